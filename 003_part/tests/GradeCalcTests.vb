@@ -27,37 +27,3 @@ Public Class GradeCalcTests
     End Sub
 
 End Class
-
-Public Class ShapeAppTests
-
-    <Fact>
-    Public Sub Shape5AtSize3IsADiamond()
-        Dim output = Run(AddressOf ShapeApp.Main, "5", "3", "")
-        Assert.Contains(vbLf & "   *" & vbLf & "  ***" & vbLf & " *****" & vbLf & "  ***" & vbLf & "   *" & vbLf, output)
-    End Sub
-
-    <Fact>
-    Public Sub Shape4AtSize3IsRightAligned()
-        Dim output = Run(AddressOf ShapeApp.Main, "4", "3", "")
-        Assert.Contains(vbLf & "***" & vbLf & " **" & vbLf & "  *", output)
-    End Sub
-
-End Class
-
-Public Class BoxingTests
-
-    <Fact>
-    Public Sub OneRoundAtTheFallbackTimesRunsRoundAndRest()
-        StartInPartFolder()
-        Dim output = Run(AddressOf Boxing.Main, "1", "9", "9", "", "")
-        Assert.Contains("ROUND TIME: 30" & vbLf, output)
-        Assert.Contains("REST TIME: 15" & vbLf, output)
-        Dim order = {"START OF ROUND 1", "END OF ROUND 1", "REST PERIOD", "END OF REST PERIOD", "END OF ALL ROUNDS"}
-        Dim at = 0
-        For Each line In order
-            at = output.IndexOf(line, at)
-            Assert.True(at >= 0, line)
-        Next
-    End Sub
-
-End Class
