@@ -14,9 +14,4 @@ Public Module ConsoleRun
         Return output.ToString()
     End Function
 
-    ''' <summary>Starts from the part's folder, which holds the sounds, as the README does.</summary>
-    Public Sub StartInPartFolder()
-        Environment.CurrentDirectory = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
-    End Sub
-
 End Module

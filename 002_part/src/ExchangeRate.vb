@@ -23,10 +23,10 @@ Public Class ExchangeRate
             Console.WriteLine("2) Foreign Currency to British Pounds")
             Console.WriteLine("***************************************************")
 
-            ' The line is converted to Integer implicitly, so text that isn't a number raises an
-            ' exception here. A valid number other than 1 or 2 reaches the invalid-choice message
-            ' instead.
-            Dim selection As Integer = Console.ReadLine()
+            ' Text that isn't a whole number leaves selection at 0, so it reaches the
+            ' invalid-choice message, as a valid number other than 1 or 2 does.
+            Dim selection As Integer
+            Integer.TryParse(Console.ReadLine(), selection)
 
             If selection = 1 Then
 
@@ -79,9 +79,13 @@ Public Class ExchangeRate
         Console.WriteLine("***************************************************")
         Console.WriteLine("Please enter currency value (2 Decimal Places);")
         Console.WriteLine("***************************************************")
-        ' The implicit conversion to Decimal raises an exception on text that isn't a number. The
-        ' prompt asks for two decimal places, but more are accepted.
-        Dim foreignValue As Decimal = Console.ReadLine()
+        ' Text that isn't a number is reported and ends this exchange. The prompt asks for two
+        ' decimal places, but more are accepted.
+        Dim foreignValue As Decimal
+        If Not Decimal.TryParse(Console.ReadLine(), foreignValue) Then
+            Console.WriteLine("Invalid Value")
+            Exit Sub
+        End If
 
         Console.WriteLine("")
 
@@ -150,7 +154,7 @@ Public Class ExchangeRate
 
         ElseIf Currency = "HKD" Then
 
-            British = Math.Round(foreignValue / 1.2507, 2)
+            British = Math.Round(foreignValue / 12.507, 2)
 
             Console.WriteLine("*************************************************")
             Console.WriteLine("For $" & foreignValue & " (HKD) you get £" & British & " (GBP)")
@@ -158,7 +162,7 @@ Public Class ExchangeRate
 
         ElseIf Currency = "JAY" Then
 
-            British = Math.Round(foreignValue / 1.3173, 2)
+            British = Math.Round(foreignValue / 131.73, 2)
 
             Console.WriteLine("*************************************************")
             Console.WriteLine("For $" & foreignValue & " (JAY) you get £" & British & " (GBP)")
@@ -166,7 +170,7 @@ Public Class ExchangeRate
 
         ElseIf Currency = "MEP" Then
 
-            British = Math.Round(foreignValue / 2.1207, 2)
+            British = Math.Round(foreignValue / 21.207, 2)
 
             Console.WriteLine("*************************************************")
             Console.WriteLine("For $" & foreignValue & " (MEP) you get £" & British & " (GBP)")
@@ -174,7 +178,7 @@ Public Class ExchangeRate
 
         ElseIf Currency = "INR" Then
 
-            British = Math.Round(foreignValue / 8.3961, 2)
+            British = Math.Round(foreignValue / 83.961, 2)
 
             Console.WriteLine("*************************************************")
             Console.WriteLine("For $" & foreignValue & " (INR) you get £" & British & " (GBP)")
@@ -219,9 +223,13 @@ Public Class ExchangeRate
         Console.WriteLine("***************************************************")
         Console.WriteLine("Please enter a GBP (Great British Pound) Value;")
         Console.WriteLine("***************************************************")
-        ' Text that isn't a number raises an exception here, just as it does for the other numeric
-        ' prompts.
-        Dim British As Decimal = Console.ReadLine()
+        ' Text that isn't a number is reported and ends this exchange, just as it does for the
+        ' foreign amount.
+        Dim British As Decimal
+        If Not Decimal.TryParse(Console.ReadLine(), British) Then
+            Console.WriteLine("Invalid Value")
+            Exit Sub
+        End If
 
         Console.WriteLine("")
 
@@ -292,7 +300,7 @@ Public Class ExchangeRate
 
         ElseIf Currency = "HKD" Then
 
-            foreignValue = Math.Round(British * 1.2507, 2)
+            foreignValue = Math.Round(British * 12.507, 2)
 
             Console.WriteLine("*************************************************")
             Console.WriteLine("For £" & British & " (GBP) you get $" & foreignValue & " (HKD)")
@@ -300,7 +308,7 @@ Public Class ExchangeRate
 
         ElseIf Currency = "JAY" Then
 
-            foreignValue = Math.Round(British * 1.3173, 2)
+            foreignValue = Math.Round(British * 131.73, 2)
 
             Console.WriteLine("*************************************************")
             Console.WriteLine("For £" & British & " (GBP) you get $" & foreignValue & " (JAY)")
@@ -308,7 +316,7 @@ Public Class ExchangeRate
 
         ElseIf Currency = "MEP" Then
 
-            foreignValue = Math.Round(British * 2.1207, 2)
+            foreignValue = Math.Round(British * 21.207, 2)
 
             Console.WriteLine("*************************************************")
             Console.WriteLine("For £" & British & " (GBP) you get $" & foreignValue & " (MEP)")
@@ -316,7 +324,7 @@ Public Class ExchangeRate
 
         ElseIf Currency = "INR" Then
 
-            foreignValue = Math.Round(British * 8.3961, 2)
+            foreignValue = Math.Round(British * 83.961, 2)
 
             Console.WriteLine("*************************************************")
             Console.WriteLine("For £" & British & " (GBP) you get $" & foreignValue & " (INR)")

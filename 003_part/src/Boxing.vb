@@ -19,16 +19,18 @@ Public Class Boxing
 
         'setting number of rounds
         Console.WriteLine("How many rounds do you require?")
-        ' The line is implicitly converted to Integer, so non-numeric input throws. Zero or
-        ' negative rounds skip the loop entirely.
-        Dim rounds As Integer = Console.ReadLine
+        ' Text that isn't a whole number counts as 0. Zero or negative rounds skip the loop
+        ' entirely.
+        Dim rounds As Integer
+        Integer.TryParse(Console.ReadLine, rounds)
         Console.WriteLine()
 
         'setting round time
         Console.WriteLine("What is the round time? (enter number ID)")
         Console.WriteLine("(1) 2 minutes")
         Console.WriteLine("(2) 3 minutes")
-        Dim roundtime As Integer = Console.ReadLine
+        Dim roundtime As Integer
+        Integer.TryParse(Console.ReadLine, roundtime)
 
         'converting round time ID to actual measurement
         Select Case roundtime
@@ -46,7 +48,8 @@ Public Class Boxing
         Console.WriteLine("What is the rest time? (enter number ID)")
         Console.WriteLine("(1) 30 Seconds")
         Console.WriteLine("(2) 60 Seconds")
-        Dim resttime As Integer = Console.ReadLine
+        Dim resttime As Integer
+        Integer.TryParse(Console.ReadLine, resttime)
 
         'converting rest time ID to actual measurement
         Select Case resttime
@@ -95,9 +98,9 @@ Public Class Boxing
             Console.WriteLine()
             Console.ForegroundColor = ConsoleColor.Cyan
 
-            ' Plays in the background from the current directory, so the round timer starts
+            ' Plays in the background from the program's own folder, so the round timer starts
             ' without waiting for the sound.
-            My.Computer.Audio.Play(CurDir() & "\bag.wav")
+            My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\bag.wav")
 
             ' Restart drops the time spent waiting for Enter, so each round counts from zero.
             sw.Restart() 'round time starts here
@@ -118,7 +121,7 @@ Public Class Boxing
             Console.WriteLine()
             Console.ForegroundColor = ConsoleColor.Gray
 
-            My.Computer.Audio.Play(CurDir() & "\bell.wav")
+            My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\bell.wav")
 
             'counting the rest time
             Dim cnt As Integer = 1

@@ -16,10 +16,13 @@ Public Class ShapeApp
         Console.WriteLine("   ****      ****     *           *      ***")
         Console.WriteLine("                                          *  ")
         Console.WriteLine("------------------------------------------------------------")
-        Dim choice As Integer = Console.ReadLine()
+        ' Text that isn't a whole number counts as 0, which draws nothing.
+        Dim choice As Integer
+        Integer.TryParse(Console.ReadLine(), choice)
         Console.WriteLine("")
         Console.WriteLine("Please specify a shape size between 1 and 25;")
-        Dim size As Integer = Console.ReadLine()
+        Dim size As Integer
+        Integer.TryParse(Console.ReadLine(), size)
         Console.WriteLine("")
 
         Select choice

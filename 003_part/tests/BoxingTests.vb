@@ -2,7 +2,6 @@ Public Class BoxingTests
 
     <Fact>
     Public Sub OneRoundAtTheFallbackTimesRunsRoundAndRest()
-        StartInPartFolder()
         Dim output = Run(AddressOf Boxing.Main, "1", "9", "9", "", "")
         Assert.Contains("ROUND TIME: 30" & vbLf, output)
         Assert.Contains("REST TIME: 15" & vbLf, output)

@@ -12,4 +12,11 @@ Public Class ShapeAppTests
         Assert.Contains(vbLf & "***" & vbLf & " **" & vbLf & "  *", output)
     End Sub
 
+    <Fact>
+    Public Sub TextForTheShapeOrSizeDrawsNothing()
+        For Each lines In {({"square", "3", ""}), ({"1", "", ""})}
+            Assert.EndsWith("between 1 and 25;" & vbLf & vbLf, Run(AddressOf ShapeApp.Main, lines))
+        Next
+    End Sub
+
 End Class

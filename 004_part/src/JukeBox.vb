@@ -1,6 +1,6 @@
 ''' <summary>
-''' Each call to Main runs one paid session. Another song starts a new call, so nothing carries over
-''' between sessions.
+''' Main runs one paid session after another. Another song starts again from the welcome, and each
+''' session reads its own money and choices, so nothing carries over between sessions.
 ''' </summary>
 Public Class JukeBox
     <STAThread()>
@@ -11,6 +11,7 @@ Public Class JukeBox
         ' Decimal keeps pence exact, so paying 1.10 leaves exactly 0.10 in change.
         Dim Coin As Decimal = 0
         'Available Music Artist
+NewSong:
         Console.ForegroundColor = ConsoleColor.Yellow
         Console.WriteLine("                 - - - - - - - - - - - - - - - ")
         Console.ForegroundColor = ConsoleColor.Red
@@ -25,9 +26,9 @@ Public Class JukeBox
         Console.ForegroundColor = ConsoleColor.Gray
         Console.WriteLine("Please INSERT money;   - -1x £1 PER PLAY")
         Console.ForegroundColor = ConsoleColor.Magenta
-        ' CDec parses using the current culture and throws on text that is not a number. An empty
-        ' line also throws, before any money check.
-        Coin = CDec(Console.ReadLine)
+        ' TryParse reads the number in the current culture. Text that is not a number, or an empty
+        ' line, leaves Coin at 0, which the money check refuses.
+        Decimal.TryParse(Console.ReadLine, Coin)
         Console.ForegroundColor = ConsoleColor.Gray
         ' Exactly 1 is accepted and 0.99 is refused. Only one play is charged per session, and any
         ' amount above 1 comes back as change.
@@ -70,8 +71,8 @@ Public Class JukeBox
             ' Upper-casing makes the artist code case-insensitive, so "bea" matches "BEA".
             Choice = Choice.ToUpper
             Console.WriteLine("")
-            ' There is no Case Else. Any other code skips straight to the replay prompt with no
-            ' message, after the pound has already been taken.
+            ' Any other code is reported as invalid, after the pound has already been taken, just as
+            ' an invalid track number is.
             Select Case Choice
                 Case "BEA"
                     Console.ForegroundColor = ConsoleColor.Yellow
@@ -109,29 +110,29 @@ Public Class JukeBox
                     ' Track numbers are compared as exact text, so " 1" or "01" counts as invalid.
                     If Choice = "1" Then
                         Console.WriteLine("Playing. . . . Come Together by The Beatles")
-                        ' CurDir is the working directory the program was started from, not the
-                        ' program's own folder. The sound files must sit under JukeBox there.
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\TheBeatles\01.wav")
+                        ' The sound files sit under JukeBox in the program's own folder, whichever
+                        ' folder the program is started from.
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\TheBeatles\01.wav")
                         GoTo EndSong
                     End If
                     If Choice = "2" Then
                         Console.WriteLine("Playing. . . . She Came In Through The Bathroom Window by The Beatles")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\TheBeatles\02.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\TheBeatles\02.wav")
                         GoTo EndSong
                     End If
                     If Choice = "3" Then
                         Console.WriteLine("Playing. . . . Eleanor Rigby by The Beatles")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\TheBeatles\03.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\TheBeatles\03.wav")
                         GoTo EndSong
                     End If
                     If Choice = "4" Then
                         Console.WriteLine("Playing. . . . Lady Madonna by The Beatles")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\TheBeatles\04.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\TheBeatles\04.wav")
                         GoTo EndSong
                     End If
                     If Choice = "5" Then
                         Console.WriteLine("Playing. . . . Let It Be by The Beatles")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\TheBeatles\05.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\TheBeatles\05.wav")
                         GoTo EndSong
                     Else
                         Console.WriteLine("- - -> Invalid Selection < - - -")
@@ -170,22 +171,22 @@ Public Class JukeBox
                     Console.ForegroundColor = ConsoleColor.Gray
                     If Choice = "1" Then
                         Console.WriteLine("Playing. . . . Beat It by Michael Jackson")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\MichaelJackson\01.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\MichaelJackson\01.wav")
                         GoTo EndSong
                     End If
                     If Choice = "2" Then
                         Console.WriteLine("Playing. . . . Billie Jean by Michael Jackson")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\MichaelJackson\02.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\MichaelJackson\02.wav")
                         GoTo EndSong
                     End If
                     If Choice = "3" Then
                         Console.WriteLine("Playing. . . . Dont Stop Til You Get Enough by Michael Jackson")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\MichaelJackson\03.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\MichaelJackson\03.wav")
                         GoTo EndSong
                     End If
                     If Choice = "4" Then
                         Console.WriteLine("Playing. . . . Smooth Criminal by Michael Jackson")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\MichaelJackson\04.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\MichaelJackson\04.wav")
                         GoTo EndSong
                     Else
                         Console.WriteLine("- - -> Invalid Selection < - - -")
@@ -224,28 +225,31 @@ Public Class JukeBox
                     Console.ForegroundColor = ConsoleColor.Gray
                     If Choice = "1" Then
                         Console.WriteLine("Playing. . . . Is This Love by Bob Marley")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\BobMarley\01.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\BobMarley\01.wav")
                         GoTo EndSong
                     End If
                     If Choice = "2" Then
                         Console.WriteLine("Playing. . . . Could You Be Loved by Bob Marley")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\BobMarley\02.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\BobMarley\02.wav")
                         GoTo EndSong
                     End If
                     If Choice = "3" Then
                         Console.WriteLine("Playing. . . . Get Up Stand Up by Bob Marley")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\BobMarley\03.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\BobMarley\03.wav")
                         GoTo EndSong
                     End If
                     If Choice = "4" Then
                         Console.WriteLine("Playing. . . . I Shot The Sheriff by Bob Marley")
-                        My.Computer.Audio.Play(CurDir() & "\JukeBox\BobMarley\04.wav")
+                        My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\JukeBox\BobMarley\04.wav")
                         GoTo EndSong
                     Else
                         Console.WriteLine("- - -> Invalid Selection < - - -")
                         GoTo EndSong
                     End If
 
+                Case Else
+                    Console.ForegroundColor = ConsoleColor.Gray
+                    Console.WriteLine("- - -> Invalid Selection < - - -")
             End Select
         Else
             ' Nothing is charged or returned here, and the amount entered is not shown again.
@@ -266,14 +270,12 @@ EndSong:
         ' ends the program.
         Choice = Choice.ToUpper
         If Choice = "Y" Then
-            ' The new round runs inside this call. When it returns, this call still continues to
-            ' the final ReadLine below.
-            Main()
+            ' The new session runs in this same call, so one Enter below ends the program.
+            GoTo NewSong
         Else
             Console.WriteLine("Good Bye")
         End If
-        ' This holds the window open until Enter is pressed. Because replays nest, after three
-        ' sessions Enter must be pressed three times before the program exits.
+        ' This holds the window open until Enter is pressed.
         Console.ReadLine()
     End Sub
 
