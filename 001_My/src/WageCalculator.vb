@@ -7,11 +7,11 @@ Public Class WageCalculator
         Dim GrossWage = 0D
         Dim TotalNumberOfHours As Decimal
         Dim AdjustedHourlyRate = 0D
-        Dim Tax As Decimal
-        Dim PAYE As Decimal
+        Dim NationalInsurance As Decimal
+        Dim TaxablePay As Decimal
         Dim NetTotal As Decimal
-        Dim TaxCode As Integer
-        Dim IncomeTaxRate As Decimal
+        Dim RateChoice As Integer
+        Dim IncomeTax As Decimal
 
         Console.WriteLine("")
         Console.WriteLine("****************************************************")
@@ -45,16 +45,16 @@ Public Class WageCalculator
         Console.WriteLine("")
 
 
-        ' The menu choice is read into TaxCode. A choice outside 1 to 4 leaves the rate at 0, so
+        ' The menu choice is read into RateChoice. A choice outside 1 to 4 leaves the rate at 0, so
         ' gross pay and all deductions come out as 0.
-        TaxCode = Console.ReadLine()
-        If TaxCode = 1 Then
+        RateChoice = Console.ReadLine()
+        If RateChoice = 1 Then
             AdjustedHourlyRate = 8.07
-        ElseIf TaxCode = 2 Then
+        ElseIf RateChoice = 2 Then
             AdjustedHourlyRate = 12.03
-        ElseIf TaxCode = 3 Then
+        ElseIf RateChoice = 3 Then
             AdjustedHourlyRate = 22.54
-        ElseIf TaxCode = 4 Then
+        ElseIf RateChoice = 4 Then
             Console.WriteLine("****************************************************")
             Console.WriteLine("Please enter a custom value;")
             Console.WriteLine("****************************************************")
@@ -84,10 +84,10 @@ Public Class WageCalculator
 
         ' National Insurance is 11% of gross, and income tax is 25% of what remains, so net is
         ' 0.6675 of gross. £650 gives 71.50, 144.625 and 433.875.
-        Tax = (0.11 * GrossWage)
-        PAYE = GrossWage - Tax
-        IncomeTaxRate = (0.25 * PAYE)
-        NetTotal = GrossWage - IncomeTaxRate - Tax
+        NationalInsurance = (0.11 * GrossWage)
+        TaxablePay = GrossWage - NationalInsurance
+        IncomeTax = (0.25 * TaxablePay)
+        NetTotal = GrossWage - IncomeTax - NationalInsurance
 
 
         Console.WriteLine("")
@@ -105,8 +105,8 @@ Public Class WageCalculator
         ' Values are only rounded for display, using round-half-to-even, so 144.625 prints as
         ' 144.62.
         Console.WriteLine("Gross Total; £" & Math.Round(GrossWage, 2))
-        Console.WriteLine("National Insurance Tax; £" & Math.Round(Tax, 2))
-        Console.WriteLine("Income Tax; £" & Math.Round(IncomeTaxRate, 2))
+        Console.WriteLine("National Insurance Tax; £" & Math.Round(NationalInsurance, 2))
+        Console.WriteLine("Income Tax; £" & Math.Round(IncomeTax, 2))
         Console.WriteLine("Net Total; £" & Math.Round(NetTotal, 2))
         Console.WriteLine("****************************************************")
 
