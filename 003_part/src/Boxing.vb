@@ -90,7 +90,7 @@ Public Class Boxing
 
             'counting the round time up second by second
 
-            Dim obj As Integer = 1
+            Dim nextsecond As Integer = 1
 
             Console.ForegroundColor = ConsoleColor.Yellow
             Console.WriteLine()
@@ -105,13 +105,13 @@ Public Class Boxing
             ' Restart drops the time spent waiting for Enter, so each round counts from zero.
             sw.Restart() 'round time starts here
 
-            ' Busy-wait loop that spins the CPU for the whole round. obj makes each whole second
-            ' print only once. With roundtime 120, lines print near 1 to 119, and 120 is usually
-            ' not printed because the loop exits first.
+            ' Busy-wait loop that spins the CPU for the whole round. nextsecond makes each whole
+            ' second print only once. With roundtime 120, lines print near 1 to 119, and 120 is
+            ' usually not printed because the loop exits first.
             While sw.Elapsed.TotalSeconds < roundtime
-                If sw.Elapsed.TotalSeconds >= obj Then
+                If sw.Elapsed.TotalSeconds >= nextsecond Then
                     Console.WriteLine(Math.Round(sw.Elapsed.TotalSeconds, 2))
-                    obj += 1
+                    nextsecond += 1
                 End If
             End While
 
