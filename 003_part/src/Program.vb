@@ -8,7 +8,7 @@ Public Class GradeCalc
 
         Dim Grade As String
         Dim UCASPoints As Integer
-        Dim UcasPoints1, UcasPoints2, TotalPoints, ForColour As Integer
+        Dim UcasPoints1, UcasPoints2, TotalPoints As Integer
 
         Console.ForegroundColor = ConsoleColor.White
 
